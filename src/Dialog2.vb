@@ -18,7 +18,6 @@ Public Class Dialog2
             Exit Sub
         End If
         Dim a As Integer
-        Dim savedinfo As String
         Dim selectedprinter As String
 
         For a = 0 To CheckedListBox1.Items.Count - 1
@@ -32,42 +31,7 @@ Public Class Dialog2
         If selectedprinter = "" Then selectedprinter = "!!!!"
 
         WriteToRegistry(selectedprinter, "SP")
-        savedinfo = ReadFromRegistry("sp")
-        protected_printers_count = 0
-
-
-        Dim sub1 As String = ""
-        Dim myColonLocation As Integer
-        Dim string1 As String
-        Dim string2 As String
-        Dim whatsleft As String
-
-        For a = 1 To Len(savedinfo)
-            whatsleft = Mid(savedinfo, a, 1)
-            If whatsleft = "!" And Mid(savedinfo, a, 4) = "!!!!" Then
-                myColonLocation = InStr(sub1, "<*>")
-                If myColonLocation Then
-                    string1 = Mid(sub1, 1, myColonLocation - 1)
-                    string2 = Mid(sub1, myColonLocation + 3)
-                    sub1 = string1
-                    whatsleft = string2
-
-                Else
-                    whatsleft = ""
-                End If
-
-                'send printer to protected printers array
-                a = a + 3
-                protected_printers_count = protected_printers_count + 1
-                protected_printers(protected_printers_count) = sub1
-                protected_passwords(protected_printers_count) = whatsleft
-
-
-                sub1 = ""
-            Else
-                sub1 = sub1 & whatsleft
-            End If
-        Next
+        loadprinters()
 
         MsgBox("Password Data Saved - Print Lock loaded and ready!", MsgBoxStyle.Information)
 
@@ -108,7 +72,7 @@ Public Class Dialog2
         Dim a As Integer
         chosen = ""
 
-
+        Version.Text = String.Format(Version.Text, My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
 
         flicense.Text = "LIC TO: " & licenseto
 
@@ -337,7 +301,7 @@ L0:
             newkey = newkey & "\huphelper.exe"
             regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
 
-            regKey.DeleteValue("PrintLock")
+            regKey.DeleteValue("PrintLock", False)
             regKey.Close()
 
 
