@@ -34,7 +34,11 @@ Public Class ConsoleTests
     Dim answered As New List(Of Form)
     Dim A As String = Host.Queues(0)
     Dim B As String = Host.Queues(1)
-    Shared F As symeria.My.MyProject.MyForms = symeria.My.MyProject.Forms
+
+    'the program's forms as its own code reaches them: one set a thread
+    Private Shared Function F() As symeria.My.MyProject.MyForms
+        Return symeria.My.MyProject.Forms
+    End Function
 
     Public Sub New()
         F.Form1 = Nothing
