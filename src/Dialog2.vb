@@ -7,7 +7,7 @@ Public Class Dialog2
         If hasadminrights = False Then
             MsgBox("Changes will not be saved, must be logged in under a user with Windows ADMIN rights!", MsgBoxStyle.Information)
             Me.Close()
-
+            Exit Sub
         End If
         If TextBox1.Text = "" Or TextBox4.Text = "" Then
             MsgBox("You must provide ADMIN Password!", MsgBoxStyle.Information)
@@ -193,9 +193,12 @@ Public Class Dialog2
     End Sub
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        On Error Resume Next
+        On Error GoTo L0
         killjobs_pq()
         Application.DoEvents()
+        Exit Sub
+L0:
+        MsgBox("Not all jobs could be cancelled: " & Err.Description, MsgBoxStyle.Information)
 
     End Sub
 
@@ -213,7 +216,10 @@ Public Class Dialog2
         Next
 
         ht2.Clear()
+        Exit Sub
 L0:
+        MsgBox("A job could not be printed: " & Err.Description, MsgBoxStyle.Information)
+        Resume Next
 
     End Sub
 

@@ -173,14 +173,18 @@ Public Class ConsoleTests
     End Sub
 
     <Fact>
-    Public Sub SavingRefusesEmptyOrMismatchedAdminPasswords()
+    Public Sub SavingRefusesBadAdminPasswordsAndUsersWithoutAdminRights()
         F.Dialog2.Show()
-        Answer(Press("OK"), Press("OK"))
+        Answer(Press("OK"), Press("OK"), Press("OK"), Press("OK"))
         F.Dialog2.OK_Button.PerformClick()
         F.Dialog2.TextBox1.Text = "adm"
         F.Dialog2.TextBox4.Text = "adn"
         F.Dialog2.OK_Button.PerformClick()
         Assert.Equal(2, answered.Count)
+        F.Dialog2.TextBox4.Text = "adm"
+        hasadminrights = False
+        F.Dialog2.OK_Button.PerformClick()
+        Assert.Equal(3, answered.Count)
         Assert.Equal("", ReadFromRegistry("p1") & ReadFromRegistry("sp"))
     End Sub
 
