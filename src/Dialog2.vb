@@ -53,7 +53,7 @@ Public Class Dialog2
     
     Private Sub Dialog2_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim chosen, passwords As String
-        Dim foundprinters As String
+        Dim startupentry As String
 
         If hasadminrights = False Then
             Button3.Visible = False
@@ -132,8 +132,8 @@ Public Class Dialog2
 
 
             regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-            foundprinters = regKey.GetValue("PrintLock")
-            If foundprinters = "" Then
+            startupentry = regKey.GetValue("PrintLock")
+            If startupentry = "" Then
                 Button3.Text = "ENABLE PRINTLOCK IN SYSTEM STARTUP"
             Else
                 Button3.Text = "DISABLE PRINTLOCK IN SYSTEM STARTUP"
@@ -262,10 +262,10 @@ L0:
         appdir = newkey
         newkey = newkey & "\huphelper.exe"
 
-        Dim foundprinters As String
+        Dim startupentry As String
         regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
-        foundprinters = regKey.GetValue("PrintLock")
-        If foundprinters = "" Then
+        startupentry = regKey.GetValue("PrintLock")
+        If startupentry = "" Then
             Button3.Text = "ENABLE PRINTLOCK IN SYSTEM STARTUP"
         Else
             Button3.Text = "DISABLE PRINTLOCK IN SYSTEM STARTUP"
