@@ -207,7 +207,7 @@ L0:
         Dim key As String
         Dim value As String
         Dim dict As Object
-        For Each itm In ht2
+        For Each itm In pausedjobs
             dict = itm
             value = dict.value
             key = dict.key
@@ -215,7 +215,7 @@ L0:
             resumejob(key, value)
         Next
 
-        ht2.Clear()
+        pausedjobs.Clear()
         Exit Sub
 L0:
         MsgBox("A job could not be printed: " & Err.Description, MsgBoxStyle.Information)

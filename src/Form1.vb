@@ -24,9 +24,9 @@ Public Class Form1
         Timer3.Enabled = False
         For a = 1 To protected_printers_count
             For Each job As PrintSystemJobInfo In ObjPrintServ.GetPrintQueue(protected_printers(a)).GetPrintJobInfoCollection()
-                If Not ht2.ContainsKey(job.JobIdentifier) Then
+                If Not pausedjobs.ContainsKey(job.JobIdentifier) Then
                     job.Pause()
-                    ht2.Add(job.JobIdentifier, protected_printers(a))
+                    pausedjobs.Add(job.JobIdentifier, protected_printers(a))
                     'a wrong password leaves the job held for PRINT ALL JOBS or CANCEL ALL JOBS
                     If InputBox("Enter the password of printer " & protected_printers(a) & ":", "PrintLock") = protected_passwords(a) Then
                         resumejob(job.JobIdentifier, protected_printers(a))

@@ -6,8 +6,8 @@ Module Module1
     Public regKey As RegistryKey
     Public protected_printers_count As Integer
     Public protected_printers(), protected_passwords() As String
-    'the held jobs: job id to printer name
-    Public ht2 As New Hashtable
+    'the jobs that the lock has paused: job id to printer name
+    Public pausedjobs As New Hashtable
 
     Sub Main()
         Application.Run(Form1)
@@ -75,7 +75,7 @@ Module Module1
                 job.Cancel()
             Next
         Next
-        ht2.Clear()
+        pausedjobs.Clear()
     End Sub
 
     Public Sub resumejob(ByVal key As Integer, ByVal value As String)

@@ -51,7 +51,7 @@ Public Class ConsoleTests
             Host.Run("cancel", "-a " & q)
         Next
         hasadminrights = True
-        ht2.Clear()
+        pausedjobs.Clear()
         protected_printers_count = 0
     End Sub
 
@@ -219,28 +219,28 @@ Public Class ConsoleTests
         Answer(Type("pw"))
         WaitFor(Function() answered.Count = 1 And F.Form1.Timer3.Enabled)
         Assert.Equal({True, False, False}, {Held(wrong), Held(right), Held(other)})
-        Assert.Equal({A, Nothing}, {ht2(wrong), ht2(other)})
+        Assert.Equal({A, Nothing}, {pausedjobs(wrong), pausedjobs(other)})
     End Sub
 
     <Fact>
     Public Sub CancelAllJobsEmptiesEveryQueue()
         Print(A)
-        ht2.Add(Print(B), B)
+        pausedjobs.Add(Print(B), B)
         F.Dialog2.Show()
         F.Dialog2.Button1.PerformClick()
         Assert.Equal("", Host.Run("lpstat", "-o " & A & "," & B))
-        Assert.Equal(0, ht2.Count)
+        Assert.Equal(0, pausedjobs.Count)
     End Sub
 
     <Fact>
     Public Sub PrintAllJobsReleasesTheHeldJobs()
         Dim id As Integer = Print(A)
         Host.Run("lp", "-i " & id & " -H hold")
-        ht2.Add(id, A)
+        pausedjobs.Add(id, A)
         F.Dialog2.Show()
         F.Dialog2.Button2.PerformClick()
         Assert.False(Held(id))
-        Assert.Equal(0, ht2.Count)
+        Assert.Equal(0, pausedjobs.Count)
     End Sub
 
     <Fact>
