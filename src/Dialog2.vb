@@ -80,9 +80,6 @@ Public Class Dialog2
 
         CheckedListBox1.Items.Clear()
 
-        Dim PSettings As New System.Drawing.Printing.PrinterSettings
-        Dim ObjPrintServ As New System.Printing.LocalPrintServer
-
         For Each strPrinter As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
             CheckedListBox1.Items.Add(strPrinter)
             ListBox1.Items.Add("")
@@ -206,11 +203,9 @@ L0:
         On Error GoTo L0
         Dim key As String
         Dim value As String
-        Dim dict As Object
         For Each itm In pausedjobs
-            dict = itm
-            value = dict.value
-            key = dict.key
+            value = itm.value
+            key = itm.key
 
             resumejob(key, value)
         Next
