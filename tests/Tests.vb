@@ -36,15 +36,15 @@ Public Class ConsoleTests
     Dim B As String = Host.Queues(1)
 
     'the program's forms as its own code reaches them: one set a thread
-    Private Shared Function F() As symeria.My.MyProject.MyForms
+    Private Shared Function Forms() As symeria.My.MyProject.MyForms
         Return symeria.My.MyProject.Forms
     End Function
 
     Public Sub New()
-        F.Form1 = Nothing
-        F.Dialog2 = Nothing
-        F.Dialog4 = Nothing
-        F.Dialog5 = Nothing
+        Forms.Form1 = Nothing
+        Forms.Dialog2 = Nothing
+        Forms.Dialog4 = Nothing
+        Forms.Dialog5 = Nothing
         Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("Software\symeria", False)
         Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True).DeleteValue("PrintLock", False)
         For Each q As String In Host.Queues
@@ -107,117 +107,117 @@ Public Class ConsoleTests
     <Fact>
     Public Sub FirstStartOpensTheConsole()
         Answer(Close)
-        F.Form1.Show()
-        Assert.Same(F.Dialog2, answered(0))
+        Forms.Form1.Show()
+        Assert.Same(Forms.Dialog2, answered(0))
     End Sub
 
     <Fact>
     Public Sub StartLoadsTheSavedPrintersAndTheLock()
         WriteToRegistry("adm", "p1")
         WriteToRegistry(A & "<*>pw!!!!" & B & "<*>!!!!", "SP")
-        F.Form1.Show()
+        Forms.Form1.Show()
         Assert.Equal(2, protected_printers_count)
         Assert.Equal({A, "pw", B, ""}, {protected_printers(1), protected_passwords(1), protected_printers(2), protected_passwords(2)})
-        Assert.True(F.Form1.Timer3.Enabled)
+        Assert.True(Forms.Form1.Timer3.Enabled)
         Assert.Equal(0, Application.OpenForms.OfType(Of Dialog2).Count)
     End Sub
 
     <Fact>
     Public Sub TheConsoleOpensWithTheAdminPasswordOnly()
         WriteToRegistry("adm", "p1")
-        F.Form1.Show()
+        Forms.Form1.Show()
         Answer(Type("wrong"), Press("OK"), Type("adm"), Close)
-        F.Form1.Button1.PerformClick()
+        Forms.Form1.Button1.PerformClick()
         Assert.Equal(2, answered.Count)
-        F.Form1.Button1.PerformClick()
-        Assert.Same(F.Dialog2, answered(3))
+        Forms.Form1.Button1.PerformClick()
+        Assert.Same(Forms.Dialog2, answered(3))
     End Sub
 
     <Fact>
     Public Sub TheConsoleShowsPrintersPasswordsLicenceAndVersion()
         WriteToRegistry("adm", "p1")
         WriteToRegistry(B & "<*>pw!!!!", "sp")
-        F.Dialog2.Show()
-        Dim i As Integer = F.Dialog2.CheckedListBox1.Items.IndexOf(B)
-        Assert.Contains(A, F.Dialog2.CheckedListBox1.Items.Cast(Of String))
-        Assert.Equal({False, True}, {F.Dialog2.CheckedListBox1.GetItemChecked(F.Dialog2.CheckedListBox1.Items.IndexOf(A)), F.Dialog2.CheckedListBox1.GetItemChecked(i)})
-        Assert.Equal("pw", F.Dialog2.ListBox1.Items(i))
-        Assert.Equal({"adm", "LIC TO: ", "V: 1.00:00:00", "ENABLE PRINTLOCK IN SYSTEM STARTUP"}, {F.Dialog2.TextBox1.Text, F.Dialog2.flicense.Text, F.Dialog2.Version.Text, F.Dialog2.Button3.Text})
-        Assert.True(F.Dialog2.Button3.Visible And F.Dialog2.Button5.Visible)
-        F.Dialog2 = Nothing
+        Forms.Dialog2.Show()
+        Dim i As Integer = Forms.Dialog2.CheckedListBox1.Items.IndexOf(B)
+        Assert.Contains(A, Forms.Dialog2.CheckedListBox1.Items.Cast(Of String))
+        Assert.Equal({False, True}, {Forms.Dialog2.CheckedListBox1.GetItemChecked(Forms.Dialog2.CheckedListBox1.Items.IndexOf(A)), Forms.Dialog2.CheckedListBox1.GetItemChecked(i)})
+        Assert.Equal("pw", Forms.Dialog2.ListBox1.Items(i))
+        Assert.Equal({"adm", "LIC TO: ", "V: 1.00:00:00", "ENABLE PRINTLOCK IN SYSTEM STARTUP"}, {Forms.Dialog2.TextBox1.Text, Forms.Dialog2.flicense.Text, Forms.Dialog2.Version.Text, Forms.Dialog2.Button3.Text})
+        Assert.True(Forms.Dialog2.Button3.Visible And Forms.Dialog2.Button5.Visible)
+        Forms.Dialog2 = Nothing
         hasadminrights = False
-        F.Dialog2.Show()
-        Assert.False(F.Dialog2.Button3.Visible Or F.Dialog2.Button5.Visible)
+        Forms.Dialog2.Show()
+        Assert.False(Forms.Dialog2.Button3.Visible Or Forms.Dialog2.Button5.Visible)
     End Sub
 
     <Fact>
     Public Sub CheckingAPrinterAsksItsPasswordTwice()
-        F.Dialog2.Show()
-        Dim i As Integer = F.Dialog2.CheckedListBox1.Items.IndexOf(A)
+        Forms.Dialog2.Show()
+        Dim i As Integer = Forms.Dialog2.CheckedListBox1.Items.IndexOf(A)
         Answer(Sub(d)
-                   F.Dialog5.TextBox2.Text = "one"
-                   F.Dialog5.TextBox3.Text = "two"
-                   F.Dialog5.OK_Button.PerformClick()
+                   Forms.Dialog5.TextBox2.Text = "one"
+                   Forms.Dialog5.TextBox3.Text = "two"
+                   Forms.Dialog5.OK_Button.PerformClick()
                End Sub, Press("OK"), Sub(d)
-                                         F.Dialog5.TextBox2.Text = "two"
-                                         F.Dialog5.OK_Button.PerformClick()
+                                         Forms.Dialog5.TextBox2.Text = "two"
+                                         Forms.Dialog5.OK_Button.PerformClick()
                                      End Sub)
-        F.Dialog2.CheckedListBox1.SetItemChecked(i, True)
-        F.Dialog2.CheckedListBox1.SelectedIndex = i
-        Assert.Equal({F.Dialog5, F.Dialog5}, {answered(0), answered(2)})
-        Assert.Equal("two", F.Dialog2.ListBox1.Items(i))
-        F.Dialog2.CheckedListBox1.SelectedIndex = F.Dialog2.CheckedListBox1.Items.IndexOf(B)
-        F.Dialog2.CheckedListBox1.SetItemChecked(i, False)
-        F.Dialog2.CheckedListBox1.SelectedIndex = i
-        Assert.Equal("", F.Dialog2.ListBox1.Items(i))
+        Forms.Dialog2.CheckedListBox1.SetItemChecked(i, True)
+        Forms.Dialog2.CheckedListBox1.SelectedIndex = i
+        Assert.Equal({Forms.Dialog5, Forms.Dialog5}, {answered(0), answered(2)})
+        Assert.Equal("two", Forms.Dialog2.ListBox1.Items(i))
+        Forms.Dialog2.CheckedListBox1.SelectedIndex = Forms.Dialog2.CheckedListBox1.Items.IndexOf(B)
+        Forms.Dialog2.CheckedListBox1.SetItemChecked(i, False)
+        Forms.Dialog2.CheckedListBox1.SelectedIndex = i
+        Assert.Equal("", Forms.Dialog2.ListBox1.Items(i))
     End Sub
 
     <Fact>
     Public Sub SavingRefusesBadAdminPasswordsAndUsersWithoutAdminRights()
-        F.Dialog2.Show()
+        Forms.Dialog2.Show()
         Answer(Press("OK"), Press("OK"), Press("OK"), Press("OK"))
-        F.Dialog2.OK_Button.PerformClick()
-        F.Dialog2.TextBox1.Text = "adm"
-        F.Dialog2.TextBox4.Text = "adn"
-        F.Dialog2.OK_Button.PerformClick()
+        Forms.Dialog2.OK_Button.PerformClick()
+        Forms.Dialog2.TextBox1.Text = "adm"
+        Forms.Dialog2.TextBox4.Text = "adn"
+        Forms.Dialog2.OK_Button.PerformClick()
         Assert.Equal(2, answered.Count)
-        F.Dialog2.TextBox4.Text = "adm"
+        Forms.Dialog2.TextBox4.Text = "adm"
         hasadminrights = False
-        F.Dialog2.OK_Button.PerformClick()
+        Forms.Dialog2.OK_Button.PerformClick()
         Assert.Equal(3, answered.Count)
         Assert.Equal("", ReadFromRegistry("p1") & ReadFromRegistry("sp"))
     End Sub
 
     <Fact>
     Public Sub SavingStoresAndLoadsTheProtectedPrinters()
-        F.Dialog2.Show()
-        Dim i As Integer = F.Dialog2.CheckedListBox1.Items.IndexOf(A)
-        F.Dialog2.CheckedListBox1.SetItemChecked(i, True)
-        F.Dialog2.ListBox1.Items(i) = "pw"
-        F.Dialog2.TextBox1.Text = "adm"
-        F.Dialog2.TextBox4.Text = "adm"
+        Forms.Dialog2.Show()
+        Dim i As Integer = Forms.Dialog2.CheckedListBox1.Items.IndexOf(A)
+        Forms.Dialog2.CheckedListBox1.SetItemChecked(i, True)
+        Forms.Dialog2.ListBox1.Items(i) = "pw"
+        Forms.Dialog2.TextBox1.Text = "adm"
+        Forms.Dialog2.TextBox4.Text = "adm"
         Answer(Press("OK"))
-        F.Dialog2.OK_Button.PerformClick()
+        Forms.Dialog2.OK_Button.PerformClick()
         Assert.Equal({"adm", A & "<*>pw!!!!"}, {ReadFromRegistry("p1"), ReadFromRegistry("sp")})
         Assert.Equal(1, protected_printers_count)
         Assert.Equal({A, "pw"}, {protected_printers(1), protected_passwords(1)})
-        Assert.True(F.Form1.Timer3.Enabled)
-        Assert.False(F.Dialog2.Visible)
+        Assert.True(Forms.Form1.Timer3.Enabled)
+        Assert.False(Forms.Dialog2.Visible)
     End Sub
 
     <Fact>
     Public Sub TheLockHoldsJobsOnProtectedPrintersUntilThePasswordIsGiven()
         WriteToRegistry("adm", "p1")
         WriteToRegistry(A & "<*>pw!!!!", "sp")
-        F.Form1.Show()
+        Forms.Form1.Show()
         Dim other As Integer = Print(B)
         Dim wrong As Integer = Print(A)
         Answer(Type("nope"))
-        WaitFor(Function() answered.Count = 1 And F.Form1.Timer3.Enabled)
+        WaitFor(Function() answered.Count = 1 And Forms.Form1.Timer3.Enabled)
         Assert.True(Held(wrong))
         Dim right As Integer = Print(A)
         Answer(Type("pw"))
-        WaitFor(Function() answered.Count = 1 And F.Form1.Timer3.Enabled)
+        WaitFor(Function() answered.Count = 1 And Forms.Form1.Timer3.Enabled)
         Assert.Equal({True, False, False}, {Held(wrong), Held(right), Held(other)})
         Assert.Equal({A, Nothing}, {pausedjobs(wrong), pausedjobs(other)})
     End Sub
@@ -226,8 +226,8 @@ Public Class ConsoleTests
     Public Sub CancelAllJobsEmptiesEveryQueue()
         Print(A)
         pausedjobs.Add(Print(B), B)
-        F.Dialog2.Show()
-        F.Dialog2.Button1.PerformClick()
+        Forms.Dialog2.Show()
+        Forms.Dialog2.Button1.PerformClick()
         Assert.Equal("", Host.Run("lpstat", "-o " & A & "," & B))
         Assert.Equal(0, pausedjobs.Count)
     End Sub
@@ -237,8 +237,8 @@ Public Class ConsoleTests
         Dim id As Integer = Print(A)
         Host.Run("lp", "-i " & id & " -H hold")
         pausedjobs.Add(id, A)
-        F.Dialog2.Show()
-        F.Dialog2.Button2.PerformClick()
+        Forms.Dialog2.Show()
+        Forms.Dialog2.Button2.PerformClick()
         Assert.False(Held(id))
         Assert.Equal(0, pausedjobs.Count)
     End Sub
@@ -246,23 +246,23 @@ Public Class ConsoleTests
     <Fact>
     Public Sub TheStartupButtonAddsAndRemovesTheRunValue()
         Dim run As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
-        F.Dialog2.Show()
+        Forms.Dialog2.Show()
         Answer(Press("OK"), Press("Yes"), Press("OK"))
-        F.Dialog2.Button3.PerformClick()
+        Forms.Dialog2.Button3.PerformClick()
         Assert.EndsWith("net48\huphelper.exe", run.GetValue("PrintLock"))
-        Assert.Equal("DISABLE PRINTLOCK IN SYSTEM STARTUP", F.Dialog2.Button3.Text)
-        F.Dialog2.Button3.PerformClick()
+        Assert.Equal("DISABLE PRINTLOCK IN SYSTEM STARTUP", Forms.Dialog2.Button3.Text)
+        Forms.Dialog2.Button3.PerformClick()
         Assert.Null(run.GetValue("PrintLock"))
-        Assert.Equal("ENABLE PRINTLOCK IN SYSTEM STARTUP", F.Dialog2.Button3.Text)
+        Assert.Equal("ENABLE PRINTLOCK IN SYSTEM STARTUP", Forms.Dialog2.Button3.Text)
     End Sub
 
     <Fact>
     Public Sub ShutDownAndUninstallAnsweredNoChangeNothing()
         Answer(Press("OK"), Press("No"), Press("No"))
-        F.Dialog2.Show()
-        F.Dialog2.Button3.PerformClick()
-        F.Dialog2.Button4.PerformClick()
-        F.Dialog2.Button5.PerformClick()
+        Forms.Dialog2.Show()
+        Forms.Dialog2.Button3.PerformClick()
+        Forms.Dialog2.Button4.PerformClick()
+        Forms.Dialog2.Button5.PerformClick()
         Assert.Equal(3, answered.Count)
         Assert.NotNull(Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run").GetValue("PrintLock"))
     End Sub
@@ -270,10 +270,10 @@ Public Class ConsoleTests
     <Fact>
     Public Sub RegisteringShowsTheUnregisteredStatus()
         Answer(Close)
-        F.Dialog2.Show()
-        F.Dialog2.Button6.PerformClick()
-        Assert.Same(F.Dialog4, answered(0))
-        Assert.Equal("UNREGISTERED", F.Dialog4.fstatus.Text)
-        Assert.Contains("free mode", F.Dialog4.TextBox2.Text)
+        Forms.Dialog2.Show()
+        Forms.Dialog2.Button6.PerformClick()
+        Assert.Same(Forms.Dialog4, answered(0))
+        Assert.Equal("UNREGISTERED", Forms.Dialog4.fstatus.Text)
+        Assert.Contains("free mode", Forms.Dialog4.TextBox2.Text)
     End Sub
 End Class
